@@ -20,4 +20,11 @@ Friend Module Windows
         Tick.Start()
         Return Tick
     End Function
+
+    ''' <summary>
+    ''' Removes the program's settings, so a test starts as a fresh, unregistered copy and leaves none behind.
+    ''' </summary>
+    Friend Sub ClearSettings()
+        If GetAllSettings("JPEG", "rg") IsNot Nothing Then DeleteSetting("JPEG")
+    End Sub
 End Module
